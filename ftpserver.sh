@@ -33,5 +33,6 @@ ListOptions "-a"
 CONF
 proftpd -c "$dir/proftpd.conf"
 for _ in $(seq 50); do [ -s "$dir/proftpd.pid" ] && break; sleep 0.1; done
+[ -s "$dir/proftpd.pid" ] || { cat "$dir/proftpd.log" >&2; exit 1; }
 echo "FTP server 127.0.0.1:$port (user livecam, password livecam) on $root"
 echo "stop: kill \$(cat $dir/proftpd.pid)"
