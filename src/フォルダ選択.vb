@@ -51,15 +51,17 @@ Public Class フォルダ選択
                 'フォルダ内のフォルダー及びファイル数分ステータス情報を取得
                 strBuff = strmr.ReadLine()
                 '取得できた行のみ一覧に追加
-                If strBuff IsNot Nothing Then
+                ' A leading "total" line names no entry and is skipped. The name is what follows
+                ' the eight fields before it, so it may hold spaces.
+                If strBuff IsNot Nothing AndAlso Not strBuff.StartsWith("total ") Then
                     'タイトル行 "ファイル資源タイプ 日付 時間 ファイル名"
                     If strBuff.StartsWith("d") = True Then
                         'フォルダー
-                        list.Text = strBuff.Substring(strBuff.LastIndexOf(" ") + 1)
+                        list.Text = System.Text.RegularExpressions.Regex.Replace(strBuff, "^(\S+\s+){8}", "")
                         list.SubItems.Add("<DIR>")
                     Else
                         'ファイル
-                        list.Text = strBuff.Substring(strBuff.LastIndexOf(" ") + 1)
+                        list.Text = System.Text.RegularExpressions.Regex.Replace(strBuff, "^(\S+\s+){8}", "")
                         list.SubItems.Add("")
                     End If
                     ListView1.Items.Add(list)

@@ -38,6 +38,9 @@ Public Class フォルダ選択Tests
     Public Sub OpeningListsTheSavedFolder()
         Assert.Equal({". <DIR>", ".. <DIR>", "a.txt ", "sub <DIR>"}, Rows())
         Assert.Equal(folder, f.TextBox1.Text)
+        File.WriteAllText(Path.Combine(root, folder, "b c.txt"), "b")
+        Assert.Equal(0, f.ViewFTPListV(url))
+        Assert.Contains("b c.txt ", Rows())
         設定.TextBox3.Text = "wrong"
         Assert.Equal(1, f.ViewFTPListV(url))
     End Sub
