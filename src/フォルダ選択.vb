@@ -158,10 +158,9 @@ Public Class フォルダ選択
         Dim strFile As String
         Dim tmpError As Exception
         Try
-            ' Only rows marked "<DIR>" are entered. A file row leaves everything as it is and
-            ' returns 0. With no selection, SelectedItems(0) throws, and the Catch turns this into
-            ' a return value of 1.
-            If ListView1.SelectedItems(0).SubItems(0).Text <> "" AndAlso ListView1.SelectedItems(0).SubItems(1).Text = "<DIR>" Then
+            ' Only rows marked "<DIR>" are entered. A file row, or no selection, leaves everything
+            ' as it is and returns 0.
+            If ListView1.SelectedItems.Count > 0 AndAlso ListView1.SelectedItems(0).SubItems(0).Text <> "" AndAlso ListView1.SelectedItems(0).SubItems(1).Text = "<DIR>" Then
                 Text_Clear(dum)
                 tmp = ListView1.SelectedItems(0).SubItems(0).Text
                 i = Nothing

@@ -51,6 +51,8 @@ Public Class フォルダ選択Tests
         Assert.Equal(0, f.Folder_Move(dum))
         Assert.Equal(folder & "/sub", f.TextBox1.Text)
         Assert.Equal({". <DIR>", ".. <DIR>"}, Rows())
+        Assert.Equal(0, f.Folder_Move(dum))
+        Assert.Equal(folder & "/sub", f.TextBox1.Text)
         SelectRow("..")
         Assert.Equal(0, f.Folder_Move(dum))
         Assert.Equal(folder, f.TextBox1.Text)
