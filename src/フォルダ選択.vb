@@ -328,8 +328,9 @@ Public Class フォルダ選択
             dummy = TextBox3.Text & " を削除します。本当によろしいですか？"
             Res = MsgBox(dummy, MsgBoxStyle.YesNo, "確認")
             If Res = MsgBoxResult.Yes Then
-                ' The second column decides between RMD and DELE.
-                If ListView1.SelectedItems(0).SubItems(1).Text = "<DIR>" Then
+                ' The second column decides between RMD and DELE. A name typed with no row selected
+                ' is deleted as a file.
+                If ListView1.SelectedItems.Count > 0 AndAlso ListView1.SelectedItems(0).SubItems(1).Text = "<DIR>" Then
                     Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
                     dum = ftp_url & "/" & TextBox1.Text & "/" & TextBox3.Text
                     intRet = Delete_Forder(dum)

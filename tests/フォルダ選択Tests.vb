@@ -86,6 +86,16 @@ Public Class フォルダ選択Tests
         Assert.False(File.Exists(Path.Combine(root, folder, "sub", "b.txt")))
         Assert.Equal(0, f.Delete_Forder(url & "/sub"))
         Assert.False(Directory.Exists(Path.Combine(root, folder, "sub")))
+        ' A name typed with no row selected is deleted as a file; a timer answers the confirmation.
+        f.TextBox3.Text = "a.txt"
+        Dim yes As New Timer With {.Interval = 100}
+        AddHandler yes.Tick, Sub()
+                                 yes.Stop()
+                                 Application.OpenForms(Application.OpenForms.Count - 1).AcceptButton.PerformClick()
+                             End Sub
+        yes.Start()
+        f.Button4.PerformClick()
+        Assert.False(File.Exists(Path.Combine(root, folder, "a.txt")))
     End Sub
 
     <Fact>
