@@ -249,6 +249,7 @@ Public Class フォルダ選択
             'WebRequestmethod.MakeDirectory
             req.Method = "MKD"
             ftpres = CType(req.GetResponse(), FtpWebResponse)
+            ftpres.Close()
         Catch ex As Exception
             intRet = 1
         End Try
@@ -292,6 +293,7 @@ Public Class フォルダ選択
             'WebRequestmethod.RemoveDirectory
             req.Method = "RMD"
             ftpres = CType(req.GetResponse(), FtpWebResponse)
+            ftpres.Close()
         Catch ex As Exception
             intRet = 1
         End Try
@@ -311,6 +313,7 @@ Public Class フォルダ選択
             'WebRequestmethod.DeleteFile
             req.Method = "DELE"
             ftpres = CType(req.GetResponse(), FtpWebResponse)
+            ftpres.Close()
         Catch ex As Exception
             intRet = 1
         End Try
