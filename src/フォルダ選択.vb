@@ -104,7 +104,6 @@ Public Class フォルダ選択
     '----------------------------------------------------------------------
     Private Sub フォルダ選択_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim intRet As Integer
-        Dim tmpError As Exception
         Try
             Text_Clear(dum)
             ' ftp_url is always the server root. ftp_file is the folder currently shown, which
@@ -128,7 +127,6 @@ Public Class フォルダ選択
             ' the form's KeyDown handler.
             KeyPreview = True
         Catch ex As Exception
-            tmpError = ex
             MsgBox("FTPサーバーへ接続ができません。アドレスやID又はパスワードを確認してください。", MsgBoxStyle.OkOnly, "エラー")
             Me.Close()
         End Try
@@ -156,7 +154,6 @@ Public Class フォルダ選択
         Dim int As Integer
         Dim int2 As Integer
         Dim strFile As String
-        Dim tmpError As Exception
         Try
             ' Only rows marked "<DIR>" are entered. A file row, or no selection, leaves everything
             ' as it is and returns 0.
@@ -202,7 +199,6 @@ Public Class フォルダ選択
                 End If
             End If
         Catch ex As Exception
-            tmpError = ex
             intRet = 1
         End Try
         Return intRet
