@@ -36,8 +36,7 @@ Public Class フォルダ選択
             req = CType(WebRequest.Create(dum), FtpWebRequest)
             'IDとパスワードを設定
             req.Credentials = New NetworkCredential(設定.TextBox2.Text, 設定.TextBox3.Text)
-            'WebRequestmethod.ListDirectoryDetails
-            req.Method = "LIST"
+            req.Method = WebRequestMethods.Ftp.ListDirectoryDetails
             'ログインを継続しない
             req.KeepAlive = False
             'ディレクトリ一覧リクエストをサーバーへ送信する
@@ -242,8 +241,7 @@ Public Class フォルダ選択
             req = CType(WebRequest.Create(dum), FtpWebRequest)
             'Ftpアカウント設定
             req.Credentials = New NetworkCredential(設定.TextBox2.Text, 設定.TextBox3.Text)
-            'WebRequestmethod.MakeDirectory
-            req.Method = "MKD"
+            req.Method = WebRequestMethods.Ftp.MakeDirectory
             ftpres = CType(req.GetResponse(), FtpWebResponse)
             ftpres.Close()
         Catch ex As Exception
@@ -286,8 +284,7 @@ Public Class フォルダ選択
             req = CType(WebRequest.Create(dum), FtpWebRequest)
             'Ftpアカウント設定
             req.Credentials = New NetworkCredential(設定.TextBox2.Text, 設定.TextBox3.Text)
-            'WebRequestmethod.RemoveDirectory
-            req.Method = "RMD"
+            req.Method = WebRequestMethods.Ftp.RemoveDirectory
             ftpres = CType(req.GetResponse(), FtpWebResponse)
             ftpres.Close()
         Catch ex As Exception
@@ -306,8 +303,7 @@ Public Class フォルダ選択
             req = CType(WebRequest.Create(dum), FtpWebRequest)
             'Ftpアカウント設定
             req.Credentials = New NetworkCredential(設定.TextBox2.Text, 設定.TextBox3.Text)
-            'WebRequestmethod.DeleteFile
-            req.Method = "DELE"
+            req.Method = WebRequestMethods.Ftp.DeleteFile
             ftpres = CType(req.GetResponse(), FtpWebResponse)
             ftpres.Close()
         Catch ex As Exception
