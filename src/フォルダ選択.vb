@@ -21,7 +21,7 @@ Public Class フォルダ選択
     '　アップフォルダのファイル別一覧
     '----------------------------------------------------------------------
     Public Function ViewFTPListV(ByRef dum) As Integer
-        Dim list As ListViewItem
+        Dim item As ListViewItem
         Dim strmr As StreamReader
         Dim intRet As Integer = 0
         strmr = Nothing
@@ -46,7 +46,7 @@ Public Class フォルダ選択
             ' A new item is made on each pass, but it is added only when a line was read. The
             ' final Nothing ends the loop without adding an empty row.
             Do
-                list = New ListViewItem()
+                item = New ListViewItem()
                 'フォルダ内のフォルダー及びファイル数分ステータス情報を取得
                 strBuff = strmr.ReadLine()
                 '取得できた行のみ一覧に追加
@@ -56,14 +56,14 @@ Public Class フォルダ選択
                     'タイトル行 "ファイル資源タイプ 日付 時間 ファイル名"
                     If strBuff.StartsWith("d") = True Then
                         'フォルダー
-                        list.Text = System.Text.RegularExpressions.Regex.Replace(strBuff, "^(\S+\s+){8}", "")
-                        list.SubItems.Add("<DIR>")
+                        item.Text = System.Text.RegularExpressions.Regex.Replace(strBuff, "^(\S+\s+){8}", "")
+                        item.SubItems.Add("<DIR>")
                     Else
                         'ファイル
-                        list.Text = System.Text.RegularExpressions.Regex.Replace(strBuff, "^(\S+\s+){8}", "")
-                        list.SubItems.Add("")
+                        item.Text = System.Text.RegularExpressions.Regex.Replace(strBuff, "^(\S+\s+){8}", "")
+                        item.SubItems.Add("")
                     End If
-                    ListView1.Items.Add(list)
+                    ListView1.Items.Add(item)
                 End If
             Loop While Not strBuff Is Nothing
         Catch ex As Exception
@@ -148,42 +148,42 @@ Public Class フォルダ選択
     '----------------------------------------------------------------------
     Public Function Folder_Move(ByRef dum) As Integer
         Dim intRet As Integer = 0
-        Dim tmp As String
-        Dim i As Object
-        Dim int As Integer
-        Dim int2 As Integer
+        Dim strName As String
+        Dim strNewUrl As String
+        Dim intLastSlash As Integer
+        Dim intParentSlash As Integer
         Dim strFile As String
         Try
             ' Only rows marked "<DIR>" are entered. A file row, or no selection, leaves everything
             ' as it is and returns 0.
             If ListView1.SelectedItems.Count > 0 AndAlso ListView1.SelectedItems(0).SubItems(0).Text <> "" AndAlso ListView1.SelectedItems(0).SubItems(1).Text = "<DIR>" Then
                 Text_Clear(dum)
-                tmp = ListView1.SelectedItems(0).SubItems(0).Text
-                i = Nothing
-                If tmp <> "" Then
-                    i = ftp_file + "/" + tmp
-                    If i <> Nothing Then
-                        If Mid(i, Len(i) - 1, 2) = ".." Then
-                            i = Mid(i, 1, Len(i) - 3)
-                            strFile = i
-                            int = strFile.LastIndexOf("/")
-                            If int = strFile.Length() - 1 Then
+                strName = ListView1.SelectedItems(0).SubItems(0).Text
+                strNewUrl = Nothing
+                If strName <> "" Then
+                    strNewUrl = ftp_file + "/" + strName
+                    If strNewUrl <> Nothing Then
+                        If Mid(strNewUrl, Len(strNewUrl) - 1, 2) = ".." Then
+                            strNewUrl = Mid(strNewUrl, 1, Len(strNewUrl) - 3)
+                            strFile = strNewUrl
+                            intLastSlash = strFile.LastIndexOf("/")
+                            If intLastSlash = strFile.Length() - 1 Then
                                 strFile = strFile.TrimEnd("/")
                             End If
-                            int2 = strFile.LastIndexOf("/")
-                            If strFile.Chars(int2 - 1) <> "/" Then
-                                strFile = strFile.Remove(int2 + 1, (strFile.Length - 1) - int2)
-                                strOldUrl = i
-                                i = strFile
+                            intParentSlash = strFile.LastIndexOf("/")
+                            If strFile.Chars(intParentSlash - 1) <> "/" Then
+                                strFile = strFile.Remove(intParentSlash + 1, (strFile.Length - 1) - intParentSlash)
+                                strOldUrl = strNewUrl
+                                strNewUrl = strFile
                             End If
                         End If
-                        If Mid(i, Len(i) - 1, 2) = "/." Then
-                            i = Mid(i, 1, Len(i) - 2)
-                        ElseIf Mid(i, Len(i), 1) = "/" Then
-                            i = Mid(i, 1, Len(i) - 1)
+                        If Mid(strNewUrl, Len(strNewUrl) - 1, 2) = "/." Then
+                            strNewUrl = Mid(strNewUrl, 1, Len(strNewUrl) - 2)
+                        ElseIf Mid(strNewUrl, Len(strNewUrl), 1) = "/" Then
+                            strNewUrl = Mid(strNewUrl, 1, Len(strNewUrl) - 1)
                         End If
                         strOldUrl = ftp_file
-                        ftp_file = i
+                        ftp_file = strNewUrl
                         If Len(ftp_file) + 2 >= Len(ftp_url) Then
                             TextBox1.Text = Mid(ftp_file, Len(ftp_url) + 2)
                             System.Windows.Forms.Application.DoEvents()
