@@ -225,8 +225,7 @@ Public Class フォルダ選択
             TextBox3.Text = ""
             ' SelectedIndexChanged also fires when the selection is removed. SelectedItems(0) then
             ' throws, and the empty Catch leaves both text boxes cleared.
-            Dim tmp As String = ListView1.SelectedItems(0).SubItems(0).Text
-            TextBox3.Text = tmp
+            TextBox3.Text = ListView1.SelectedItems(0).SubItems(0).Text
         Catch ex As Exception
         End Try
     End Sub
@@ -317,11 +316,9 @@ Public Class フォルダ選択
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
         Dim intRet As Integer
         Dim Res As Object
-        Dim dummy As String
         ' "." and ".." are the current and parent entries and are never sent for deletion.
         If (TextBox3.Text <> "") And (TextBox3.Text <> "..") And (TextBox3.Text <> ".") Then
-            dummy = TextBox3.Text & " を削除します。本当によろしいですか？"
-            Res = MsgBox(dummy, MsgBoxStyle.YesNo, "確認")
+            Res = MsgBox(TextBox3.Text & " を削除します。本当によろしいですか？", MsgBoxStyle.YesNo, "確認")
             If Res = MsgBoxResult.Yes Then
                 ' The second column decides between RMD and DELE. A name typed with no row selected
                 ' is deleted as a file.
